@@ -874,7 +874,7 @@ Public Class Form1
                 Label3.Text = "Default Value: 300"
             ElseIf fn = "tower" Then
                 Label3.Text = "Default Value: 500"
-            ElseIf fn = "temple" Then
+            ElseIf fn = "preacher training" Then
                 Label3.Text = "Default Value: 800"
             ElseIf fn = "spy training" Then
                 Label3.Text = "Default Value: 800"
