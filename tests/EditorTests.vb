@@ -9,6 +9,7 @@ Public Class EditorTests
 
     Public Sub New()
         Microsoft.Win32.Registry.SetValue(SaveKey, "NoRegistery", "1")
+        ' Selecting an item with no stored value shows a warning, so Blast has one.
         Microsoft.Win32.Registry.SetValue(SaveKey, "SpellsRangesBlast", "3072")
         form = OpenEditor("teddy.exe", "REG")
     End Sub
