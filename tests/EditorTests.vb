@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The jobs of the main window, driven through Form1 in a registry where NoRegistery is "1", so
-''' each start skips the Default.conf import.
+''' each start skips the Default.conf import, but the first start's, which clears the key first.
 ''' </summary>
 Public Class EditorTests
     Implements IDisposable
@@ -8,9 +8,9 @@ Public Class EditorTests
     Private ReadOnly form As Form1
 
     Public Sub New()
-        Microsoft.Win32.Registry.SetValue(SaveKey, "NoRegistery", "1")
+        Registry.SetValue(SaveKey, "NoRegistery", "1")
         ' Selecting an item with no stored value shows a warning, so Blast has one.
-        Microsoft.Win32.Registry.SetValue(SaveKey, "SpellsRangesBlast", "3072")
+        Registry.SetValue(SaveKey, "SpellsRangesBlast", "3072")
         form = OpenEditor("teddy.exe", "REG")
     End Sub
 
@@ -58,11 +58,12 @@ Public Class EditorTests
 
     <Fact>
     Public Sub SelectItemShowsDefaultAndStoredValue()
-        Microsoft.Win32.Registry.SetValue(SaveKey, "SpellsRangesBlast", "3100")
+        Registry.SetValue(SaveKey, "SpellsRangesBlast", "3100")
         SelectItem(form, "Ranges", "Blast")
         Assert.Equal("Default Value: 3072", form.Label3.Text)
         Assert.Equal("Object: Blast", form.Label2.Text)
         Assert.Equal("3100", form.MaskedTextBox1.Text)
+        Assert.True(form.MaskedTextBox1.Top >= form.Label5.Bottom)
 
         ' Charge Time > Bloodlust has no stored value in this registry.
         Dim texts As List(Of String) = Answer(Sub() SelectItem(form, "Charge_time", "Bloodlust"))
@@ -84,8 +85,8 @@ Public Class EditorTests
 
     <Fact>
     Public Sub DefaultStoresTheShownDefault()
-        Microsoft.Win32.Registry.SetValue(SaveKey, "BuildingsWood RequirmentTower", "1")
-        Microsoft.Win32.Registry.SetValue(SaveKey, "BuildingsWood RequirmentPreacher Training", "1")
+        Registry.SetValue(SaveKey, "BuildingsWood RequirmentTower", "1")
+        Registry.SetValue(SaveKey, "BuildingsWood RequirmentPreacher Training", "1")
         SelectItem(form, "Wood_Requirment", "Tower")
         SelectItem(form, "Wood_Requirment", "Preacher Training")
         Assert.Equal("Default Value: 800", form.Label3.Text)
@@ -124,13 +125,41 @@ Public Class EditorTests
     Public Sub SaveAsExportsTheKeyToExportConf()
         SelectItem(form, "Ranges", "Blast")
         form.MaskedTextBox1.Text = "3456"
-        ' Mono writes a changed registry key to disk about 3 s later; REG reads it from there.
-        Pump(4000)
-
         Dim texts As List(Of String) = Answer(Sub() form.ToolStripMenuItem1.PerformClick())
         Assert.StartsWith("Save Completed!", Assert.Single(texts))
         Dim export As String = Path.Combine(Environment.CurrentDirectory, "export.conf")
         Assert.True(WaitFor(Function() File.Exists(export) AndAlso File.ReadAllText(export).Contains("""SpellsRangesBlast""=""3456""")))
+    End Sub
+
+    <Fact>
+    Public Sub OpenImportsTheChosenFile()
+        SelectItem(form, "Ranges", "Blast")
+        Assert.Equal("3072", form.MaskedTextBox1.Text)
+        ' A file as reg.exe exports it: UTF-16 with a byte order mark.
+        Dim saved As String = Path.Combine(Environment.CurrentDirectory, "saved.conf")
+        File.WriteAllText(saved, "Windows Registry Editor Version 5.00" & vbCrLf & vbCrLf &
+            "[HKEY_CURRENT_USER\Software\RalriLia\Pop Game Vals\Save]" & vbCrLf &
+            """SpellsRangesBlast""=""4321""" & vbCrLf, Text.Encoding.Unicode)
+
+        Dim texts As List(Of String) = Answer(Sub() form.OpenToolStripMenuItem1.PerformClick(), saved)
+        Assert.Equal("Settings Loaded!", Assert.Single(texts))
+        Assert.True(WaitFor(Function() "4321".Equals(Stored("SpellsRangesBlast"))))
+        SelectItem(form, "Grow_Rates")
+        SelectItem(form, "Ranges", "Blast")
+        Assert.Equal("4321", form.MaskedTextBox1.Text)
+        ' Past the 3 s in which Mono would write a key it holds open back to disk.
+        Pump(4000)
+        Assert.Equal("4321", Stored("SpellsRangesBlast"))
+    End Sub
+
+    <Fact>
+    Public Sub FirstStartImportsDefaultConf()
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\RalriLia\Pop Game Vals\Save")
+        Using firstStart As Form1 = OpenEditor("teddy.exe", "REG", "Default.conf")
+            Assert.True(WaitFor(Function() "1".Equals(Stored("NoRegistery"))))
+            SelectItem(firstStart, "Ranges", "Blast")
+            Assert.Equal("3072", firstStart.MaskedTextBox1.Text)
+        End Using
     End Sub
 
     <Fact>

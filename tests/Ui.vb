@@ -72,8 +72,11 @@ Module Ui
         Return texts
     End Function
 
+    ''' <summary>The registry as the editor reads and writes it, the key opened and closed at each call.</summary>
+    ReadOnly Property Registry As Populous_Game_Values_Editor.My.KeyOpenedPerCallRegistry = Populous_Game_Values_Editor.My.MyProject.Computer.Registry
+
     Function Stored(ByVal name As String) As Object
-        Return Microsoft.Win32.Registry.GetValue(SaveKey, name, Nothing)
+        Return Registry.GetValue(SaveKey, name, Nothing)
     End Function
 
     ''' <summary>Selects the section node with the given name and then, if given, the item.</summary>
