@@ -465,11 +465,13 @@ Public Class Form1
         ' point. The two are always set together above.
         Label1.Text = "Section: " + Obje.ToString.Replace("_", " ")
 
-        'Enable Text Field
-        If Obje = "Nothing Selected..." Then
+        'Enable Text Field and Default button once an item is chosen
+        If Obje = "Nothing Selected..." Or ListBox1.SelectedIndex = -1 Then
             MaskedTextBox1.Enabled = False
+            Button2.Enabled = False
         Else
             MaskedTextBox1.Enabled = True
+            Button2.Enabled = True
         End If
 
     End Sub
@@ -484,6 +486,7 @@ Public Class Form1
 
         'Reset
         PictureBox1.Image = My.Resources.unknow
+        Label3.Text = "Default Value: No Val"
 
         ' Items.Clear in AfterSelect can raise this event with no selection. SelectedItem is then
         ' Nothing and ToString throws, so the handler leaves early.
@@ -1077,7 +1080,7 @@ Public Class Form1
         ' SaveKey returns an untyped Object. True here means only that the export command was
         ' launched without an exception.
         If Me.SaveKey = True Then
-            MsgBox("Save Completed!" + ControlChars.NewLine + "Your file has been saved to:" + ControlChars.NewLine + Windows.Forms.Application.StartupPath, 64)
+            MsgBox("Save Completed!" + ControlChars.NewLine + "Your file has been saved to:" + ControlChars.NewLine + CurDir(), 64)
         End If
     End Sub
 
@@ -1153,9 +1156,7 @@ Public Class Form1
 
         'deletes same file, so it can be written too while opening
         Try
-            ' This path is relative to the working directory and independent of the file chosen
-            ' above.
-            Kill("constant.dat")
+            Kill(path)
         Catch ex As Exception
             'Ignore no file or path is nothing
         End Try
@@ -1200,6 +1201,8 @@ Public Class Form1
         write("P3CONST_SP_W_RANGE_SHIELD =  " & RegQuery("SpellsRangesMagic Sheild"))
         write("P3CONST_SP_W_RANGE_TELEPORT =  " & RegQuery("SpellsRangesTeleport"))
         write("P3CONST_SP_W_RANGE_BLOODLUST =  " & RegQuery("SpellsRangesBloodlust"))
+        write("P3CONST_SP_W_RANGE_WWIND =  " & RegQuery("SpellsRangesTornado"))
+        write("P3CONST_SP_W_RANGE_SWAMP =  " & RegQuery("SpellsRangesSwamp"))
 
         write(ControlChars.NewLine + "# Mana Requirements")
         write("P3CONST_SPELL_BLAST =  " & RegQuery("SpellsMana RequirmentsBlast"))
@@ -1279,7 +1282,7 @@ Public Class Form1
         write("P3CONST_LIFE_PREACH =  " & RegQuery("UnitsMax HealthPreist"))
         write("P3CONST_LIFE_SWARR =  " & RegQuery("UnitsMax HealthFireWarrior"))
         write("P3CONST_LIFE_SHAMEN =  " & RegQuery("UnitsMax HealthShaman"))
-        write("value")
+        write("# value")
 
         write(ControlChars.NewLine + "# Tower Ranges")
         write("P3CONST_BRAVE_DT_RADIUS =  " & RegQuery("UnitsTower RangesBrave"))
@@ -1326,9 +1329,9 @@ Public Class Form1
         write("P3CONST_HUMAN_TRAIN_MANA_WARR =  " & RegQuery("BuildingsTraining Mana CostWarrior Training"))
         write("P3CONST_HUMAN_TRAIN_MANA_SPY =  " & RegQuery("BuildingsTraining Mana CostSpy Training"))
         write("P3CONST_HUMAN_TRAIN_MANA_PREACH =  " & RegQuery("BuildingsTraining Mana CostPreacher Training"))
-        write("conversion")
+        write("# conversion")
         write("P3CONST_HUMAN_TRAIN_MANA_SWARR = " & RegQuery("BuildingsTraining Mana CostFireWarrior Training"))
-        write("conversion")
+        write("# conversion")
 
         write(ControlChars.NewLine + "# Wood Reauired")
         write("P3CONST_WOOD_VEHICLE_BOAT1 =  " & RegQuery("TranspotationWood RequiredBoat"))

@@ -47,7 +47,7 @@ Public Class EditorTests
         Assert.Equal(6, form.ListBox1.Items.Count)
         Assert.Equal("Root: Trees", form.Label4.Text)
         Assert.Equal("Section: Grow Rates", form.Label1.Text)
-        Assert.True(form.MaskedTextBox1.Enabled)
+        Assert.False(form.MaskedTextBox1.Enabled)
 
         SelectItem(form, "Node_Spells_Root")
         Assert.Empty(form.ListBox1.Items)
@@ -63,6 +63,7 @@ Public Class EditorTests
         Assert.Equal("Default Value: 3072", form.Label3.Text)
         Assert.Equal("Object: Blast", form.Label2.Text)
         Assert.Equal("3100", form.MaskedTextBox1.Text)
+        Assert.True(form.MaskedTextBox1.Enabled)
         Assert.True(form.MaskedTextBox1.Top >= form.Label5.Bottom)
 
         ' Charge Time > Bloodlust has no stored value in this registry.
@@ -81,6 +82,13 @@ Public Class EditorTests
         Assert.StartsWith("Warning: This is not a number", Assert.Single(texts))
         Assert.Equal("", form.MaskedTextBox1.Text)
         Assert.Equal("3500", Stored("SpellsRangesBlast"))
+
+        ' A new section takes no value, typed or default, before one of its items is chosen.
+        SelectItem(form, "Mana_Requirements")
+        Assert.False(form.MaskedTextBox1.Enabled)
+        Dim manaBlast As Object = Stored("SpellsMana RequirmentsBlast")
+        form.Button2.PerformClick()
+        Assert.Equal(manaBlast, Stored("SpellsMana RequirmentsBlast"))
     End Sub
 
     <Fact>
@@ -94,18 +102,32 @@ Public Class EditorTests
         form.Button2.PerformClick()
         Assert.Equal("800", form.MaskedTextBox1.Text)
         Assert.Equal("800", Stored("BuildingsWood RequirmentPreacher Training"))
+
+        ' Charge Time > Bloodlust has no default, so the button stores nothing there.
+        Answer(Sub() SelectItem(form, "Charge_time", "Bloodlust"))
+        Assert.Equal("Default Value: No Val", form.Label3.Text)
+        Answer(Sub() form.Button2.PerformClick())
+        Assert.Null(Stored("SpellsCharge TimeBloodlust"))
     End Sub
 
     <Fact>
     Public Sub ExportWritesConstantsFile()
         SelectItem(form, "Ranges", "Blast")
         form.MaskedTextBox1.Text = "3500"
+        Registry.SetValue(SaveKey, "SpellsRangesTornado", "4096")
+        Registry.SetValue(SaveKey, "SpellsRangesSwamp", "6144")
         Dim target As String = Path.Combine(Environment.CurrentDirectory, "constants.dat")
+        ' Another file in the working directory is left alone.
+        Dim other As String = Path.Combine(Environment.CurrentDirectory, "constant.dat")
+        File.WriteAllText(other, "")
 
         Answer(Sub() form.SaveToolStripMenuItem1.PerformClick(), target)
         Dim lines As String() = File.ReadAllLines(target)
         Assert.Equal("#   POP3 BALANCE FILE  ", lines(1))
         Assert.Contains("P3CONST_SP_W_RANGE_BLAST =  3500", lines)
+        Assert.Contains("P3CONST_SP_W_RANGE_WWIND =  4096", lines)
+        Assert.Contains("P3CONST_SP_W_RANGE_SWAMP =  6144", lines)
+        Assert.True(File.Exists(other))
         Dim notEdited As Integer = Array.IndexOf(lines, "######### NOT EDITED (Be Careful) #########")
         Assert.True(notEdited > 0)
         Assert.Equal(form.TextBox1.Text, String.Join(Environment.NewLine, lines.Skip(notEdited + 1)))
