@@ -1041,10 +1041,10 @@ Public Class Form1
                 End
             End If
 
-            ' Shell returns as soon as reg.exe starts. Style 2 starts it minimized with focus, so
+            ' Shell returns as soon as reg.exe starts minimized with focus, so
             ' the form keeps loading while the import runs. The quotes keep a path with spaces as
             ' one argument. Values in the file overwrite stored values of the same name.
-            Shell("REG IMPORT " & """" & "Default.conf" & """" & " ", 2)
+            Shell("REG IMPORT " & """" & "Default.conf" & """" & " ", AppWinStyle.MinimizedFocus)
         End If
 
         ' Opens every category so all sections are visible at start.
@@ -1080,7 +1080,7 @@ Public Class Form1
         ' SaveKey returns an untyped Object. True here means only that the export command was
         ' launched without an exception.
         If Me.SaveKey = True Then
-            MsgBox("Save Completed!" + ControlChars.NewLine + "Your file has been saved to:" + ControlChars.NewLine + CurDir(), 64)
+            MsgBox("Save Completed!" + ControlChars.NewLine + "Your file has been saved to:" + ControlChars.NewLine + CurDir(), MsgBoxStyle.Information)
         End If
     End Sub
 
@@ -1099,7 +1099,7 @@ Public Class Form1
             End Try
 
             'Saves Reg Key to File            
-            Shell("REG EXPORT " & """" & "HKCU\Software\RalriLia\Pop Game Vals\Save" & """" & " " & "export.conf", 2)
+            Shell("REG EXPORT " & """" & "HKCU\Software\RalriLia\Pop Game Vals\Save" & """" & " " & "export.conf", AppWinStyle.MinimizedFocus)
             ' Shell does not wait, so the export may still be running when True is returned.
             Return True
         Catch ex As Exception
@@ -1404,7 +1404,7 @@ Public Class Form1
 
         ' The import runs asynchronously, so the message may appear before it finishes. The value
         ' box is not reloaded here; reselecting an item reads the imported value.
-        Shell("REG IMPORT " & """" & fileDialog.FileName & """" & " ", 2)
+        Shell("REG IMPORT " & """" & fileDialog.FileName & """" & " ", AppWinStyle.MinimizedFocus)
         MsgBox("Settings Loaded!")
 
     End Sub
@@ -1440,7 +1440,7 @@ Public Class Form1
 
         ' The quotes keep a path with spaces as one argument. Shell does not wait, so the message
         ' appears while the console window is still open.
-        Shell("teddy.exe -e " + """" + fileDialog.FileName + """", 2)
+        Shell("teddy.exe -e " + """" + fileDialog.FileName + """", AppWinStyle.MinimizedFocus)
         MsgBox("File Decrypted! (Close Console Window)")
     End Sub
 
@@ -1474,7 +1474,7 @@ Public Class Form1
         Dim myProcess1 As New Process()
 
         ' Shell returns at once; the console window stays open until the tool ends or is closed.
-        Shell("teddy.exe -e " + """" + fileDialog.FileName + """", 2)
+        Shell("teddy.exe -e " + """" + fileDialog.FileName + """", AppWinStyle.MinimizedFocus)
         MsgBox("File Encrypted! (Close Console Window)")
     End Sub
 End Class
