@@ -456,7 +456,6 @@ Public Class Form1
             root = "Nothing Selected..."
             Obje = "Nothing Selected..."
             Label2.Text = "Object: Nothing Selected..."
-        Else
         End If
 
         'Sets Label Values
@@ -1025,7 +1024,6 @@ Public Class Form1
 
         'Gets Reg Val
         Dim ConfImported As Object
-        Dim exists As Boolean
 
         ' A missing value returns the default 0, which is not "1", so the import below runs.
         ConfImported = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\RalriLia\Pop Game Vals\Save", "NoRegistery", 0)
@@ -1034,9 +1032,7 @@ Public Class Form1
 
         Else
             ' Also resolved against the working directory.
-            exists = My.Computer.FileSystem.FileExists("Default.conf")
-
-            If exists = False Then
+            If My.Computer.FileSystem.FileExists("Default.conf") = False Then
                 MsgBox("Error: Cannot load default registery!", MsgBoxStyle.Critical)
                 End
             End If
@@ -1376,9 +1372,6 @@ Public Class Form1
     'Open from *.CONF Registery File
     Private Sub OpenToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem1.Click
         ' Imports a registry file chosen by the user into HKCU through reg.exe.
-        Dim file As String
-        Dim fileInfo As System.IO.FileInfo
-
         Dim fileDialog As New OpenFileDialog
 
         ' Starts in the working directory, where Default.conf and export.conf are read and
@@ -1389,11 +1382,7 @@ Public Class Form1
         fileDialog.FilterIndex = 1
         fileDialog.RestoreDirectory = True
 
-        If fileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim filePath As String = fileDialog.FileName 'as string
-            fileInfo = New System.IO.FileInfo(filePath)
-            file = fileInfo.Name
-        End If
+        fileDialog.ShowDialog()
 
         ' Cancel leaves FileName empty, and "" equals Nothing in Visual Basic, so the import is
         ' skipped.
@@ -1415,9 +1404,6 @@ Public Class Form1
     ''' working directory.
     ''' </summary>
     Private Sub DecryptConstantsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DecryptConstantsToolStripMenuItem.Click
-        Dim file As String
-        Dim fileInfo As System.IO.FileInfo
-
         Dim fileDialog As New OpenFileDialog
 
         fileDialog.InitialDirectory = Environment.CurrentDirectory
@@ -1427,11 +1413,7 @@ Public Class Form1
         fileDialog.RestoreDirectory = True
 
 
-        If fileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim filePath As String = fileDialog.FileName 'as string
-            fileInfo = New System.IO.FileInfo(filePath)
-            file = fileInfo.Name
-        End If
+        fileDialog.ShowDialog()
 
         If fileDialog.FileName = Nothing Then
             Exit Sub
@@ -1449,9 +1431,6 @@ Public Class Form1
     ''' decrypt handler.
     ''' </summary>
     Private Sub EncryptConstantsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles EncryptConstantsToolStripMenuItem.Click
-        Dim file As String
-        Dim fileInfo As System.IO.FileInfo
-
         Dim fileDialog As New OpenFileDialog
 
         fileDialog.InitialDirectory = Environment.CurrentDirectory
@@ -1460,18 +1439,12 @@ Public Class Form1
         fileDialog.FilterIndex = 1
         fileDialog.RestoreDirectory = True
 
-        If fileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim filePath As String = fileDialog.FileName 'as string
-            fileInfo = New System.IO.FileInfo(filePath)
-            file = fileInfo.Name
-        End If
+        fileDialog.ShowDialog()
 
         If fileDialog.FileName = Nothing Then
             Exit Sub
 
         End If
-
-        Dim myProcess1 As New Process()
 
         ' Shell returns at once; the console window stays open until the tool ends or is closed.
         Shell("teddy.exe -e " + """" + fileDialog.FileName + """", AppWinStyle.MinimizedFocus)
