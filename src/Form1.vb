@@ -481,7 +481,7 @@ Public Class Form1
     ''' </summary>
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
         'For Default Values
-        Dim fn As Object
+        Dim fn As String
 
         'Reset
         PictureBox1.Image = My.Resources.unknow
@@ -860,9 +860,9 @@ Public Class Form1
                 Label3.Text = "Default Value: 60"
             ElseIf fn = "shaman" Then
                 Label3.Text = "Default Value: 60"
-            ElseIf fn.ToString.Contains("blast rate") Then
+            ElseIf fn.Contains("blast rate") Then
                 Label3.Text = "Default Value: 25"
-            ElseIf fn.ToString.Contains("blast damage") Then
+            ElseIf fn.Contains("blast damage") Then
                 Label3.Text = "Default Value: 100"
             End If
 
@@ -896,42 +896,42 @@ Public Class Form1
         ElseIf Obje = "Training Mana Cost" Then
             If fn = "warrior training" Then
                 Label3.Text = "Default Value: 3500"
-            ElseIf fn.ToString.Contains("spy") Then
+            ElseIf fn.Contains("spy") Then
                 Label3.Text = "Default Value: 4000"
-            ElseIf fn.ToString.Contains("preacher") Then
+            ElseIf fn.Contains("preacher") Then
                 Label3.Text = "Default Value: 3500"
-            ElseIf fn.ToString.Contains("firewarrior") Then
+            ElseIf fn.Contains("firewarrior") Then
                 Label3.Text = "Default Value: 4000"
             End If
 
         ElseIf Obje = "Wood Required" Then
             If fn = "boat" Then
                 Label3.Text = "Default Value: 400"
-            ElseIf fn.ToString.Contains("balloon") Then
+            ElseIf fn.Contains("balloon") Then
                 Label3.Text = "Default Value: 300"
             End If
 
         ElseIf Obje = "Life Time" Then
             If fn = "boat" Then
                 Label3.Text = "Default Value: 5000"
-            ElseIf fn.ToString.Contains("balloon") Then
+            ElseIf fn.Contains("balloon") Then
                 Label3.Text = "Default Value: 5000"
             End If
 
         ElseIf Obje = "Spell Unit Effect" Then
             If fn = "aod blast damage" Then
                 Label3.Text = "Default Value: 10"
-            ElseIf fn.ToString.Contains("aod kill count") Then
+            ElseIf fn.Contains("aod kill count") Then
                 Label3.Text = "Default Value: 40"
-            ElseIf fn.ToString.Contains("hypnosis units effected") Then
+            ElseIf fn.Contains("hypnosis units effected") Then
                 Label3.Text = "Default Value: 6"
-            ElseIf fn.ToString.Contains("invisibilliy units effected") Then
+            ElseIf fn.Contains("invisibilliy units effected") Then
                 Label3.Text = "Default Value: 6"
-            ElseIf fn.ToString.Contains("lightning units effected") Then
+            ElseIf fn.Contains("lightning units effected") Then
                 Label3.Text = "Default Value: 6"
-            ElseIf fn.ToString.Contains("magic sheild units effected") Then
+            ElseIf fn.Contains("magic sheild units effected") Then
                 Label3.Text = "Default Value: 6"
-            ElseIf fn.ToString.Contains("spy disguise delay") Then
+            ElseIf fn.Contains("spy disguise delay") Then
                 Label3.Text = "Default Value: 63"
             End If
 
