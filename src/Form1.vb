@@ -485,6 +485,8 @@ Public Class Form1
 
         'Reset
         PictureBox1.Image = My.Resources.unknow
+        ' Kept for an item with no default below. Button2 copies this text as it is, and "No Val"
+        ' then fails the number check.
         Label3.Text = "Default Value: No Val"
 
         ' Items.Clear in AfterSelect can raise this event with no selection. SelectedItem is then
@@ -960,10 +962,6 @@ Public Class Form1
             ElseIf fn = "large hut" Then
                 Label3.Text = "Default Value: 120"
             End If
-        Else
-            ' Covers the placeholder state and any root not handled above. Button2 copies this
-            ' text as it is, and "No Val" then fails the number check.
-            Label3.Text = "Default Value: No Val"
         End If
 
         Label2.Text = "Object: " + ListBox1.SelectedItem.ToString
